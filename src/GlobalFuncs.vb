@@ -1,0 +1,16 @@
+Module GlobalFuncs
+
+    ''' <summary>
+    ''' Returns 23 characters, with the milliseconds after a colon rather than a dot.
+    ''' </summary>
+    Function GetUTC() As String
+
+        Dim currentZone As System.TimeZone = System.TimeZone.CurrentTimeZone
+        Dim currentUniDT As Date = currentZone.ToUniversalTime(DateTime.Now)
+        Dim vbUDT = currentUniDT.ToString("yyyy-MM-dd HH':'mm':'ss':'fff") ' +3 characters to indicate milliseconds, this makes timestamps easier for humans
+
+        Return vbUDT
+
+    End Function
+
+End Module
