@@ -47,6 +47,8 @@ Partial Class frmMain
         Me.lblMyURL = New System.Windows.Forms.Label()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
+        Me.chkAutoLoad = New System.Windows.Forms.CheckBox()
+        Me.lblIsDownloaded = New System.Windows.Forms.Label()
         Me.SuspendLayout()
         '
         'cboBand
@@ -276,6 +278,17 @@ Partial Class frmMain
         Me.Timer2.Enabled = True
         Me.Timer2.Interval = 1000
         '
+        'chkAutoLoad
+        '
+        Me.chkAutoLoad.Enabled = False
+        Me.chkAutoLoad.Name = "chkAutoLoad"
+        Me.chkAutoLoad.Visible = False
+        '
+        'lblIsDownloaded
+        '
+        Me.lblIsDownloaded.Name = "lblIsDownloaded"
+        Me.lblIsDownloaded.Visible = False
+        '
         'frmMain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
@@ -301,6 +314,8 @@ Partial Class frmMain
         Me.Controls.Add(Me.lblFreq)
         Me.Controls.Add(Me.cboMode)
         Me.Controls.Add(Me.cboBand)
+        Me.Controls.Add(Me.chkAutoLoad)
+        Me.Controls.Add(Me.lblIsDownloaded)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
@@ -334,5 +349,7 @@ Partial Class frmMain
     Friend WithEvents lblHelp As System.Windows.Forms.Label
     Friend WithEvents lblClose As System.Windows.Forms.Label
     Friend WithEvents lblMyURL As System.Windows.Forms.Label
+    Friend WithEvents chkAutoLoad As System.Windows.Forms.CheckBox
+    Friend WithEvents lblIsDownloaded As System.Windows.Forms.Label
 
 End Class

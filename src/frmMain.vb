@@ -23,6 +23,8 @@ Public Class frmMain
         Dim Band As Integer
         Dim Mode As Integer
         Dim Offset As Integer
+        Dim KeepOnTop As CheckState
+        Dim EnableAutoload As CheckState
     End Structure
 
     Public Structure FreqRec
@@ -316,7 +318,7 @@ Public Class frmMain
     ''' <summary>
     ''' Modifiers must match exactly, so Ctrl+Shift together leaves the step at 1.
     ''' </summary>
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown, Me.KeyUp
         ScrollMultiplier = 1
         If e.Modifiers = Keys.Control Then ScrollMultiplier = 10
         If e.Modifiers = Keys.Shift Then ScrollMultiplier = 100
