@@ -22,18 +22,16 @@ Partial Class frmHelp
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.txtHelp = New System.Windows.Forms.TextBox()
+        Me.lblHelpText = New System.Windows.Forms.Label()
         Me.SuspendLayout()
         '
-        'txtHelp
+        'lblHelpText
         '
-        Me.txtHelp.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.txtHelp.Multiline = True
-        Me.txtHelp.Name = "txtHelp"
-        Me.txtHelp.ReadOnly = True
-        Me.txtHelp.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.txtHelp.TabIndex = 0
-        Me.txtHelp.Text = "olctl sets the Olivia dial, offset and RF out frequency in fldigi." & vbCrLf & vbCrLf & _
+        Me.lblHelpText.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lblHelpText.Name = "lblHelpText"
+        Me.lblHelpText.Padding = New System.Windows.Forms.Padding(8)
+        Me.lblHelpText.TabIndex = 0
+        Me.lblHelpText.Text = "olctl sets the Olivia dial, offset and RF out frequency in fldigi." & vbCrLf & vbCrLf & _
             "Band, Mode: choose a band, then one of its Olivia modes (tones-bandwidth). Dial, offset and mode are set from the band plan." & vbCrLf & vbCrLf & _
             "Dial: the dial frequency in kHz. << and >> move it 1 kHz, < and > 500 Hz, ^ goes back to the band plan's dial." & vbCrLf & vbCrLf & _
             "Offset: the audio offset in Hz. < and > move it 50 Hz, ^ goes back to the band plan's offset." & vbCrLf & vbCrLf & _
@@ -47,8 +45,8 @@ Partial Class frmHelp
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(460, 340)
-        Me.Controls.Add(Me.txtHelp)
+        Me.ClientSize = New System.Drawing.Size(460, 450)
+        Me.Controls.Add(Me.lblHelpText)
         Me.Name = "frmHelp"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "olctl Help"
@@ -56,5 +54,5 @@ Partial Class frmHelp
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents txtHelp As System.Windows.Forms.TextBox
+    Friend WithEvents lblHelpText As System.Windows.Forms.Label
 End Class
