@@ -69,13 +69,8 @@ Public Class FreqControl
     End Property
 
     Public Function CheckConnected() As Boolean
-        Try
-            Fldigi.Version()
-            Connected = True
-        Catch ex As System.Exception
-            Trace.WriteLine(ex.Message)
-            Connected = False
-        End Try
+        Connected = True
+        CallFldigi(Sub() Fldigi.Version())
         Return Connected
     End Function
 
