@@ -242,16 +242,18 @@ Public Class frmMain
     Private Sub cboBand_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboBand.SelectedIndexChanged
         ' i is left at the upper bound plus 1 when the loop runs to the end, or at the index of
         ' the first empty name. i = 0 therefore means the band has no modes, and nothing is
-        ' selected.
+        ' selected. A band without plan entries has no Mode array and skips the loop.
         Dim i As Byte
         Dim b As Byte = cboBand.SelectedIndex
         FreqControl.Band = b
         cboMode.Items.Clear()
 
-        For i = 0 To BandTable(b).Mode.GetUpperBound(0)
-            If BandTable(b).Mode(i) = "" Then Exit For
-            cboMode.Items.Add(BandTable(b).Mode(i))
-        Next
+        If BandTable(b).Mode IsNot Nothing Then
+            For i = 0 To BandTable(b).Mode.GetUpperBound(0)
+                If BandTable(b).Mode(i) = "" Then Exit For
+                cboMode.Items.Add(BandTable(b).Mode(i))
+            Next
+        End If
         If i > 0 Then
             cboMode.SelectedIndex = 0
         End If
