@@ -99,8 +99,6 @@ Public Class XmlRpcProxyGen
                     Return Double.Parse(typed.InnerText, CultureInfo.InvariantCulture)
                 Case "i4", "int"
                     Return Integer.Parse(typed.InnerText, CultureInfo.InvariantCulture)
-                Case "boolean"
-                    Return typed.InnerText.Trim = "1"
                 Case Else
                     Return typed.InnerText
             End Select
