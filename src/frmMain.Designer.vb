@@ -32,8 +32,8 @@ Partial Class frmMain
         Me.Label3 = New System.Windows.Forms.Label()
         Me.lblCentre = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
-        Me.btnOffsetUp10 = New System.Windows.Forms.Button()
-        Me.btnOffsetDn10 = New System.Windows.Forms.Button()
+        Me.btnOffsetUp50 = New System.Windows.Forms.Button()
+        Me.btnOffsetDn50 = New System.Windows.Forms.Button()
         Me.btnOffsetDefault = New System.Windows.Forms.Button()
         Me.btnDn1K = New System.Windows.Forms.Button()
         Me.btnDefaultDial = New System.Windows.Forms.Button()
@@ -146,25 +146,25 @@ Partial Class frmMain
         Me.Label5.TextAlign = System.Drawing.ContentAlignment.TopRight
         Me.ToolTip1.SetToolTip(Me.Label5, "Centre  Frequency of Transmit Signal")
         '
-        'btnOffsetUp10
+        'btnOffsetUp50
         '
-        Me.btnOffsetUp10.Location = New System.Drawing.Point(372, 89)
-        Me.btnOffsetUp10.Name = "btnOffsetUp10"
-        Me.btnOffsetUp10.Size = New System.Drawing.Size(23, 23)
-        Me.btnOffsetUp10.TabIndex = 10
-        Me.btnOffsetUp10.Text = ">"
-        Me.ToolTip1.SetToolTip(Me.btnOffsetUp10, "+50Hz")
-        Me.btnOffsetUp10.UseVisualStyleBackColor = True
+        Me.btnOffsetUp50.Location = New System.Drawing.Point(372, 89)
+        Me.btnOffsetUp50.Name = "btnOffsetUp50"
+        Me.btnOffsetUp50.Size = New System.Drawing.Size(23, 23)
+        Me.btnOffsetUp50.TabIndex = 10
+        Me.btnOffsetUp50.Text = ">"
+        Me.ToolTip1.SetToolTip(Me.btnOffsetUp50, "+50Hz")
+        Me.btnOffsetUp50.UseVisualStyleBackColor = True
         '
-        'btnOffsetDn10
+        'btnOffsetDn50
         '
-        Me.btnOffsetDn10.Location = New System.Drawing.Point(313, 89)
-        Me.btnOffsetDn10.Name = "btnOffsetDn10"
-        Me.btnOffsetDn10.Size = New System.Drawing.Size(23, 23)
-        Me.btnOffsetDn10.TabIndex = 11
-        Me.btnOffsetDn10.Text = "<"
-        Me.ToolTip1.SetToolTip(Me.btnOffsetDn10, "-50Hz")
-        Me.btnOffsetDn10.UseVisualStyleBackColor = True
+        Me.btnOffsetDn50.Location = New System.Drawing.Point(313, 89)
+        Me.btnOffsetDn50.Name = "btnOffsetDn50"
+        Me.btnOffsetDn50.Size = New System.Drawing.Size(23, 23)
+        Me.btnOffsetDn50.TabIndex = 11
+        Me.btnOffsetDn50.Text = "<"
+        Me.ToolTip1.SetToolTip(Me.btnOffsetDn50, "-50Hz")
+        Me.btnOffsetDn50.UseVisualStyleBackColor = True
         '
         'btnOffsetDefault
         '
@@ -304,8 +304,8 @@ Partial Class frmMain
         Me.Controls.Add(Me.btnDefaultDial)
         Me.Controls.Add(Me.btnDn1K)
         Me.Controls.Add(Me.btnOffsetDefault)
-        Me.Controls.Add(Me.btnOffsetDn10)
-        Me.Controls.Add(Me.btnOffsetUp10)
+        Me.Controls.Add(Me.btnOffsetDn50)
+        Me.Controls.Add(Me.btnOffsetUp50)
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.lblCentre)
         Me.Controls.Add(Me.Label3)
@@ -334,8 +334,8 @@ Partial Class frmMain
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents lblCentre As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents btnOffsetUp10 As System.Windows.Forms.Button
-    Friend WithEvents btnOffsetDn10 As System.Windows.Forms.Button
+    Friend WithEvents btnOffsetUp50 As System.Windows.Forms.Button
+    Friend WithEvents btnOffsetDn50 As System.Windows.Forms.Button
     Friend WithEvents btnOffsetDefault As System.Windows.Forms.Button
     Friend WithEvents btnDn1K As System.Windows.Forms.Button
     Friend WithEvents btnDefaultDial As System.Windows.Forms.Button

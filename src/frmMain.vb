@@ -407,7 +407,7 @@ Public Class frmMain
         End With
     End Sub
 
-    Private Sub btnOffsetDn10_Click(sender As Object, e As EventArgs) Handles btnOffsetDn10.Click
+    Private Sub btnOffsetDn50_Click(sender As Object, e As EventArgs) Handles btnOffsetDn50.Click
         With FreqControl
             ' Steps by 50 Hz, matching the button's tooltip.
             .OffsetFrequency = .OffsetFrequency - 50
@@ -422,7 +422,7 @@ Public Class frmMain
         End With
     End Sub
 
-    Private Sub btnOffsetUp10_Click(sender As Object, e As EventArgs) Handles btnOffsetUp10.Click
+    Private Sub btnOffsetUp50_Click(sender As Object, e As EventArgs) Handles btnOffsetUp50.Click
         With FreqControl
             .OffsetFrequency = .OffsetFrequency + 50
         End With

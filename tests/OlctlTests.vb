@@ -133,7 +133,7 @@ Public Class OlctlTests
 
             form.cboBand.SelectedIndex = 5
             form.cboMode.SelectedIndex = 1
-            form.btnOffsetUp10.PerformClick()
+            form.btnOffsetUp50.PerformClick()
             form.Left = 222
             form.Top = 111
             form.GetType.GetMethod("SaveSettings", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, {configFile})
@@ -177,7 +177,7 @@ Public Class OlctlTests
     <Fact>
     Public Sub OffsetButtonWheelAndRightClickMoveFldigisCarrier()
         Dim form As frmMain = ShowMainForm()
-        form.btnOffsetUp10.PerformClick()
+        form.btnOffsetUp50.PerformClick()
         Raise(form, "OnKeyDown", New KeyEventArgs(Keys.ShiftKey Or Keys.Shift))
         Raise(form.lblOffset, "OnMouseWheel", WheelDown)
         Assert.Equal({"7071.500", "1450", "7072.950"}, Displays(form))
@@ -190,7 +190,7 @@ Public Class OlctlTests
     <Fact>
     Public Sub RFOutWheelMovesTheDialAndRightClickRestoresDialAndOffset()
         Dim form As frmMain = ShowMainForm()
-        form.btnOffsetUp10.PerformClick()
+        form.btnOffsetUp50.PerformClick()
         Raise(form.lblCentre, "OnMouseWheel", WheelUp)
         Assert.Equal({"7071.501", "1550", "7073.051"}, Displays(form))
         Assert.Contains("<double>7071501.0", Fldigi.Rpc("main.get_frequency"))
