@@ -149,7 +149,7 @@ Public Class frmMain
 
         Refresh()
         ' KeyPreview lets the form see modifier keys while a frequency label holds focus.
-        ' Form1_KeyDown depends on this to set the wheel step.
+        ' frmMain_KeyDownOrUp depends on this to set the wheel step.
         KeyPreview = True
         Timer2.Interval = 2000
         Timer2.Enabled = True
@@ -320,7 +320,7 @@ Public Class frmMain
     ''' <summary>
     ''' Modifiers must match exactly, so Ctrl+Shift together leaves the step at 1.
     ''' </summary>
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown, Me.KeyUp
+    Private Sub frmMain_KeyDownOrUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown, Me.KeyUp
         ScrollMultiplier = 1
         If e.Modifiers = Keys.Control Then ScrollMultiplier = 10
         If e.Modifiers = Keys.Shift Then ScrollMultiplier = 100
