@@ -64,7 +64,7 @@ Public Class frmConfig
         ' Cleared first so the about list never keeps lines from an earlier load.
         lb.Items.Clear()
 
-        szTempString = "AppVer: " & Application.ProductVersion.ToString
+        szTempString = "AppVer: " & Application.ProductVersion
         lb.Items.Add(szTempString)
         szTempString = "DBVer:  " & Globals.BandPlanStatus.PlanVer & " " & Globals.BandPlanStatus.PlanDate
         lb.Items.Add(szTempString)

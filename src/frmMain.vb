@@ -72,7 +72,7 @@ Public Class frmMain
             lblMyURL.Font = New Font(lblMyURL.Font.Name, lblMyURL.Font.Size, FontStyle.Regular)
         End If
 
-        ToolTip1.SetToolTip(Me, Application.ProductName & vbCrLf & "V " & My.Application.Info.Version.ToString & vbCrLf & My.Application.Info.Copyright.ToString)
+        ToolTip1.SetToolTip(Me, Application.ProductName & vbCrLf & "V " & My.Application.Info.Version.ToString & vbCrLf & My.Application.Info.Copyright)
         Dim s As String
         s = "Use mouse scrollwheel to change" & vbCrLf & "Ctrl + scrollwheel = 10x" & vbCrLf & "Shift + scrollwheel = 100x"
         ToolTip1.SetToolTip(lblFreq, s)
@@ -123,7 +123,7 @@ Public Class frmMain
         Try
             myIniFile.Load(ConfigFile, False)
         Catch ex As System.Exception
-            Trace.WriteLine(ex.Message.ToString)
+            Trace.WriteLine(ex.Message)
         End Try
 
         ' Val turns a missing or non-numeric value into 0.
@@ -165,7 +165,7 @@ Public Class frmMain
         Try
             BandFile.Load(sBandFilePath, False)
         Catch ex As System.Exception
-            Trace.WriteLine(ex.Message.ToString)
+            Trace.WriteLine(ex.Message)
             ' End stops the whole program at once, and no FormClosing handler runs.
             MsgBox("Fatal Error trying to load up Bandplans database." & vbCrLf & "Please try reinstalling program" & vbCrLf & "Program will now end")
             End
@@ -213,13 +213,13 @@ Public Class frmMain
                 ' Freq, Offset and Mode are parallel arrays that share index j. The
                 ' string-to-number conversions use the current culture's number format.
                 ReDim Preserve BandTable(i).Freq(j)
-                BandTable(i).Freq(j) = Data(0).ToString
+                BandTable(i).Freq(j) = Data(0)
 
                 ReDim Preserve BandTable(i).Offset(j)
-                BandTable(i).Offset(j) = Data(1).ToString
+                BandTable(i).Offset(j) = Data(1)
 
                 ReDim Preserve BandTable(i).Mode(j)
-                BandTable(i).Mode(j) = ModeNames(Data(2).ToString)
+                BandTable(i).Mode(j) = ModeNames(Data(2))
 
                 j = j + 1
             Loop While sval <> ""
