@@ -7,9 +7,7 @@ Module GlobalFuncs
 
         Dim currentZone As System.TimeZone = System.TimeZone.CurrentTimeZone
         Dim currentUniDT As Date = currentZone.ToUniversalTime(DateTime.Now)
-        Dim vbUDT = currentUniDT.ToString("yyyy-MM-dd HH':'mm':'ss':'fff") ' +3 characters to indicate milliseconds, this makes timestamps easier for humans
-
-        Return vbUDT
+        Return currentUniDT.ToString("yyyy-MM-dd HH':'mm':'ss':'fff") ' +3 characters to indicate milliseconds, this makes timestamps easier for humans
 
     End Function
 
