@@ -41,7 +41,7 @@ Public Class frmConfig
 
     End Sub
 
-    Private Sub chkAutoload_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkEnableAutoload.CheckedChanged
+    Private Sub chkEnableAutoload_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkEnableAutoload.CheckedChanged
 
     End Sub
 
